@@ -176,4 +176,35 @@ Public Class TelroTixTests
             rc.ClosePort()
         End Using
     End Sub
+
+    <Theory>
+    <InlineData(1, "D=3")>
+    <InlineData(3, "T=20")>
+    <InlineData(5, "P=2")>
+    Public Sub StartEventGoesOnPastAReadingThatTimedOut(ByVal sensor As Integer, ByVal readings As String)
+        Using robot As New Robot(readings)
+            Dim rc As New telroTix.RoCar01
+            Dim raised As Integer = 0, passes As Integer = 0
+            AddHandler rc.DIPsChanged, Sub(b) raised += 1
+            AddHandler rc.TempChanged, Sub(b) raised += 1
+            AddHandler rc.MicsChanged, Sub(b) raised += 1
+            Dim delay As FieldInfo = GetType(telroTix.RoCar01).GetField("delay", BindingFlags.NonPublic Or BindingFlags.Instance)
+            Using timeout As New Timer With {.Interval = 100}
+                AddHandler timeout.Tick, Sub() delay.SetValue(rc, 100000000L)
+                AddHandler rc.SensorAsked, Sub()
+                                               passes += 1
+                                               If passes = 1 Then
+                                                   robot.Pause()
+                                                   timeout.Start()
+                                               End If
+                                               If passes = 3 Then rc.StopEvent()
+                                           End Sub
+                rc.SetEvent(sensor)
+                rc.StartEvent()
+            End Using
+            Assert.Equal(0, raised)
+            Assert.Equal(3, passes)
+            rc.ClosePort()
+        End Using
+    End Sub
 End Class

@@ -344,6 +344,8 @@ Public Class RoCar01
                     errflag = 1
                 Case &H1F45
                     errflag = 1
+                Case Is <> 0
+                    errflag = 1
             End Select
             If errflag = 0 Then
                 comp = &H49
@@ -395,13 +397,14 @@ Public Class RoCar01
 
     Public Sub StartEvent()
 
-        ' Baselines are read once so the first pass raises only on a change. The microphone gets
-        ' none, so its first nonzero reading raises MicsChanged at once.
+        ' Baselines are read once so the first pass raises only on a change. A reading that timed
+        ' out (256) raises nothing.
         If EventSelect <> 0 Then
             dipflag(0) = DIPsIn()
             camflag(0) = CamsIn()
             tempflag(0) = TempIn()
             touchsflag(0) = TouchsIn()
+            Micsflag(0) = MicsIn()
         End If
         ' Blocks the caller until EventSelect becomes 0, for example through StopEvent or
         ' ClosePort called from a handler.
@@ -409,7 +412,7 @@ Public Class RoCar01
             Application.DoEvents()
             If EventSelect = 1 Then 'DIP
                 dipflag(1) = DIPsIn()
-                If dipflag(0) <> dipflag(1) Then
+                If dipflag(1) <> &H100 And dipflag(0) <> dipflag(1) Then
                     dipflag(0) = dipflag(1)
                     RaiseEvent DIPsChanged(dipflag(0))
                 End If
@@ -421,7 +424,7 @@ Public Class RoCar01
                 End If
             ElseIf EventSelect = 3 Then 'Temp
                 tempflag(1) = TempIn()
-                If tempflag(0) <> tempflag(1) Then
+                If tempflag(1) <> &H100 And tempflag(0) <> tempflag(1) Then
                     tempflag(0) = tempflag(1)
                     RaiseEvent TempChanged(tempflag(0))
                 End If
@@ -433,7 +436,7 @@ Public Class RoCar01
                 End If
             ElseIf EventSelect = 5 Then 'Mics
                 Micsflag(1) = MicsIn()
-                If Micsflag(0) <> Micsflag(1) Then
+                If Micsflag(1) <> &H100 And Micsflag(0) <> Micsflag(1) Then
                     Micsflag(0) = Micsflag(1)
                     RaiseEvent MicsChanged(Micsflag(0))
                 End If
