@@ -24,7 +24,7 @@ Public Class Form1
             RC.WaitN(80)
             ' Each move is a short pulse: stop before taking the next reading.
             RC.MoveC("X"c)
-            d = c
+            d = 1
             c = RC.CamsIn()
         Loop
         ' d stays 0 only when the first reading was already 7, so the loop never ran and the car
