@@ -50,22 +50,25 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' The clicked item checks itself through CheckOnClick. These lines uncheck the others so only
-    ''' one speed stays checked.
+    ''' The clicked item stays checked, also when CheckOnClick has just unchecked it, and these
+    ''' lines uncheck the others, so only one speed stays checked.
     ''' </summary>
     Private Sub 慢ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 慢ToolStripMenuItem.Click
+        慢ToolStripMenuItem.Checked = True
         快ToolStripMenuItem.Checked = False
         中ToolStripMenuItem.Checked = False
         ToolStripSplitButton1.Tag = "S"
     End Sub
 
     Private Sub 中ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 中ToolStripMenuItem.Click
+        中ToolStripMenuItem.Checked = True
         快ToolStripMenuItem.Checked = False
         慢ToolStripMenuItem.Checked = False
         ToolStripSplitButton1.Tag = "M"
     End Sub
 
     Private Sub 快ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 快ToolStripMenuItem.Click
+        快ToolStripMenuItem.Checked = True
         中ToolStripMenuItem.Checked = False
         慢ToolStripMenuItem.Checked = False
         ToolStripSplitButton1.Tag = "F"
@@ -200,6 +203,7 @@ Public Class Form1
     Private Sub ToolStripMenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem2.Click
         ' The same one-checked rule applies to the track items. The bitmaps were loaded once in
         ' Form1_Load.
+        ToolStripMenuItem2.Checked = True
         Me.BackgroundImage = bm1
         無ToolStripMenuItem.Checked = False
         ToolStripMenuItem3.Checked = False
@@ -207,6 +211,7 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
+        ToolStripMenuItem4.Checked = True
         Me.BackgroundImage = bm3
         ToolStripMenuItem2.Checked = False
         ToolStripMenuItem3.Checked = False
@@ -214,6 +219,7 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
+        ToolStripMenuItem3.Checked = True
         Me.BackgroundImage = bm2
         ToolStripMenuItem2.Checked = False
         無ToolStripMenuItem.Checked = False
@@ -221,6 +227,7 @@ Public Class Form1
     End Sub
 
     Private Sub 無ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 無ToolStripMenuItem.Click
+        無ToolStripMenuItem.Checked = True
         Me.BackgroundImage = bm0
         ToolStripMenuItem2.Checked = False
         ToolStripMenuItem3.Checked = False
