@@ -78,4 +78,15 @@ Public Module Input
     Public Sub Raise(ByVal target As Object, ByVal name As String, ByVal e As EventArgs)
         target.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, New Type() {e.GetType()}, Nothing).Invoke(target, New Object() {e})
     End Sub
+
+    ''' <summary>
+    ''' A timer that, on each tick, brings rc's wait for a reply to its limit: a reply that never
+    ''' comes ends the wait at once rather than after minutes.
+    ''' </summary>
+    Public Function Timeout(ByVal rc As telroTix.RoCar01) As Timer
+        Dim delay As FieldInfo = GetType(telroTix.RoCar01).GetField("delay", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub() delay.SetValue(rc, 100000000L)
+        Return timer
+    End Function
 End Module

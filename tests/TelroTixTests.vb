@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' telroTix.RoCar01 against the robot stand-in: what the robot received, and what came back.
 ''' </summary>
@@ -104,10 +102,8 @@ Public Class TelroTixTests
         Using robot As New Robot("B=7")
             Dim rc As New telroTix.RoCar01
             robot.Pause()
-            ' No reply comes back: bring the wait's count to its limit rather than wait minutes.
-            Dim delay As FieldInfo = GetType(telroTix.RoCar01).GetField("delay", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Using timeout As New Timer With {.Interval = 100, .Enabled = True}
-                AddHandler timeout.Tick, Sub() delay.SetValue(rc, 100000000L)
+            Using timing As Timer = Timeout(rc)
+                timing.Start()
                 Assert.Equal(0, rc.CamsIn())
             End Using
             rc.ClosePort()
@@ -188,14 +184,12 @@ Public Class TelroTixTests
             AddHandler rc.DIPsChanged, Sub(b) raised += 1
             AddHandler rc.TempChanged, Sub(b) raised += 1
             AddHandler rc.MicsChanged, Sub(b) raised += 1
-            Dim delay As FieldInfo = GetType(telroTix.RoCar01).GetField("delay", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Using timeout As New Timer With {.Interval = 100}
-                AddHandler timeout.Tick, Sub() delay.SetValue(rc, 100000000L)
+            Using timing As Timer = Timeout(rc)
                 AddHandler rc.SensorAsked, Sub()
                                                passes += 1
                                                If passes = 1 Then
                                                    robot.Pause()
-                                                   timeout.Start()
+                                                   timing.Start()
                                                End If
                                                If passes = 3 Then rc.StopEvent()
                                            End Sub
