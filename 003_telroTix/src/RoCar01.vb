@@ -329,7 +329,7 @@ Public Class RoCar01
         Dim i As Integer
         ' Tries COM1 to COM16 in order and keeps the first port whose 0x49 handshake leaves inval
         ' at 1.
-        For i = 0 To 16 - 1
+        For i = 0 To UBound(PortsName)
             Dim errflag As Integer = 0
             flag = 0
             delay = 0
@@ -356,9 +356,7 @@ Public Class RoCar01
                     delay = delay + 1
                 Loop Until (flag = 1) Or (delay > 100000000)
                 If inval = 1 Then
-                    Dim bRole As Integer
-                    bRole = 1
-                    OpenPort = bRole
+                    OpenPort = 1
                     Exit Function
                 Else
                     ' A port that opens but does not answer 1 is closed before the next name is
@@ -368,9 +366,8 @@ Public Class RoCar01
             End If
         Next
         ' No port answered, so a message box is shown and 0 returned.
-        Dim bROle2 As Integer = 0
         MsgBox("無法開啟,請檢查硬體線路並重新開啟程式")
-        OpenPort = bROle2
+        OpenPort = 0
     End Function
     Public Function ClosePort() As Integer
         ' Clearing EventSelect before closing lets a running StartEvent loop end at its next
@@ -382,7 +379,7 @@ Public Class RoCar01
     End Function
     Public Sub New()
         ' The result is discarded, so the object is still created after a failed open.
-        Dim bRGV As Integer = OpenPort()
+        OpenPort()
     End Sub
 
     Public Sub StopEvent()
@@ -410,31 +407,31 @@ Public Class RoCar01
         ' ClosePort called from a handler.
         Do While (EventSelect <> 0)
             Application.DoEvents()
-            If EventSelect = 1 Then 'DIP
+            If EventSelect = DipSwitch Then
                 dipflag(1) = DIPsIn()
                 If dipflag(1) <> &H100 And dipflag(0) <> dipflag(1) Then
                     dipflag(0) = dipflag(1)
                     RaiseEvent DIPsChanged(dipflag(0))
                 End If
-            ElseIf EventSelect = 2 Then 'Cam
+            ElseIf EventSelect = CamSwitch Then
                 camflag(1) = CamsIn()
                 If camflag(0) <> camflag(1) Then
                     camflag(0) = camflag(1)
                     RaiseEvent CamsChanged(camflag(0))
                 End If
-            ElseIf EventSelect = 3 Then 'Temp
+            ElseIf EventSelect = TempSwitch Then
                 tempflag(1) = TempIn()
                 If tempflag(1) <> &H100 And tempflag(0) <> tempflag(1) Then
                     tempflag(0) = tempflag(1)
                     RaiseEvent TempChanged(tempflag(0))
                 End If
-            ElseIf EventSelect = 4 Then 'Touchs
+            ElseIf EventSelect = TouchsSwitch Then
                 touchsflag(1) = TouchsIn()
                 If touchsflag(0) <> touchsflag(1) Then
                     touchsflag(0) = touchsflag(1)
                     RaiseEvent TouchsChanged(touchsflag(0))
                 End If
-            ElseIf EventSelect = 5 Then 'Mics
+            ElseIf EventSelect = MicsSwitch Then
                 Micsflag(1) = MicsIn()
                 If Micsflag(1) <> &H100 And Micsflag(0) <> Micsflag(1) Then
                     Micsflag(0) = Micsflag(1)
