@@ -144,12 +144,12 @@ Public Class Form1
                 ' Example for heading 2 going forward: 0.707 gives no move. The next tick gives
                 ' 1.414, so it moves 1 pixel and keeps 0.414.
                 If Math.Abs(aCarMove(Car, PICXR)) >= 1 Then
-                    iXr = Math.Sign(aCarMove(Car, PICXR)) * 1
-                    aCarMove(Car, PICXR) += (iXr * -1)
+                    iXr = Math.Sign(aCarMove(Car, PICXR))
+                    aCarMove(Car, PICXR) -= iXr
                 End If
                 If Math.Abs(aCarMove(Car, PICYR)) >= 1 Then
-                    iYr = Math.Sign(aCarMove(Car, PICYR)) * 1
-                    aCarMove(Car, PICYR) += (iYr * -1)
+                    iYr = Math.Sign(aCarMove(Car, PICYR))
+                    aCarMove(Car, PICYR) -= iYr
                 End If
 
                 'Update Car

@@ -315,7 +315,7 @@ Public Class RoCar01
 
         ' For example, byDec = 165 gives "&HA5". Chars(2) is the high digit "A" and Chars(3) is
         ' the low digit "5".
-        csHex = String.Format("&H{0:X2}", byDec, byDec)
+        csHex = String.Format("&H{0:X2}", byDec)
         csBin = ""
 
         ' The high digit is added first, so csBin reads most significant bit first. For example,
@@ -394,14 +394,14 @@ Public Class RoCar01
         byResult = 0
         ' Each Tag is multiplied by its bit weight. With every Tag at 0 or 1 the sum stays within
         ' 0 to 255, and DIP 1 through 4 on gives 15.
-        byResult += fm2.Label17.Tag()
-        byResult += fm2.Label18.Tag() * 2
-        byResult += fm2.Label19.Tag() * 4
-        byResult += fm2.Label20.Tag() * 8
-        byResult += fm2.Label21.Tag() * 16
-        byResult += fm2.Label22.Tag() * 32
-        byResult += fm2.Label23.Tag() * 64
-        byResult += fm2.Label24.Tag() * 128
+        byResult += fm2.Label17.Tag
+        byResult += fm2.Label18.Tag * 2
+        byResult += fm2.Label19.Tag * 4
+        byResult += fm2.Label20.Tag * 8
+        byResult += fm2.Label21.Tag * 16
+        byResult += fm2.Label22.Tag * 32
+        byResult += fm2.Label23.Tag * 64
+        byResult += fm2.Label24.Tag * 128
         RaiseEvent SensorAsked()
 
         Return byResult
@@ -488,8 +488,7 @@ Public Class RoCar01
     '   - 1
     '-------------------------------------------------------------------------
     Public Function MusicOut(ByVal iTone As Integer, ByVal iDuration As Integer) As Integer
-        Dim iFrequency As Integer, iTime As Integer
-        iTime = iDuration
+        Dim iFrequency As Integer
 
         ' Most bands span five tone numbers per frequency. Some wider bands share one frequency:
         ' 73 to 112 all give 262 Hz and 173 to 212 all give 523 Hz.
@@ -579,11 +578,11 @@ Public Class RoCar01
         ' A tone outside 1 to 272, including 0, gives frequency 0 and becomes a silent wait of the
         ' same length.
         If iFrequency = 0 Then
-            Call WaitN(iTime * 100)
+            Call WaitN(iDuration * 100)
         Else
             ' Console.Beep blocks until the tone ends. Its duration must be positive. For example,
             ' tone 150 with duration 3 plays 392 Hz for 300 ms.
-            Console.Beep(iFrequency, iTime * 100)
+            Console.Beep(iFrequency, iDuration * 100)
         End If
         Return 1
     End Function
