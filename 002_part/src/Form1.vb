@@ -174,6 +174,6 @@ Public Class Form1
 
         ' "X" is sent only after the last note, once the loop has ended.
         RC.MoveC("X"c)
-        RC.SSDisplayOut(CByte(2), CByte(16))
+        RC.SSDisplayOut(2, 16)
     End Sub
 End Class

@@ -3,7 +3,7 @@ Public Class Form1
 
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim b, c, d As Integer
+        Dim c, d As Integer
         d = 0 '確定
         c = RC.CamsIn()
         Do While c <> 7
